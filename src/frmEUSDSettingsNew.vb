@@ -1,0 +1,83 @@
+Public Class frmEUSDSettingsNew
+    Inherits System.Windows.Forms.Form
+
+    Private lIni As clsHandleIni
+
+    Public Property Ini() As clsHandleIni
+        Get
+            Return lIni
+        End Get
+        Set(ByVal value As clsHandleIni)
+            lIni = value
+        End Set
+    End Property
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK1.Click
+        Try
+
+            If txtEmailAddr.Text <> "" And txtEmailAddr.Text.IndexOf("@") = -1 Then
+                strMsg = "You need to enter a valid email address if you wish to use one."
+                MsgBox(strMsg, MsgBoxStyle.Information, "JALROZO")
+                txtEmailAddr.Focus()
+                Return
+            End If
+
+            lIni.SetValue(gKeys(6), txtSMTP.Text)
+            lIni.SetValue(gKeys(7), txtEmailAddr.Text)
+            lIni.SetValue(gKeys(8), txtProxy.Text)
+            lIni.SetValue(gKeys(10), txtUserName.Text)
+            lIni.SetValue(gKeys(9), txtPassword.Text)
+
+            lIni.SetValue(gKeys(11), txtDomain.Text)
+
+            Dim strx As String = IIf(chkBypass.Checked = True, "1", "0")
+            lIni.SetValue(gKeys(12), strx)
+
+            Dim stry As String = IIf(chkView.Checked = True, "1", "0")
+            lIni.SetValue(gKeys(13), stry)
+
+            lIni.Save()
+
+            Me.Close()
+
+
+        Catch ex As Exception
+            ITAXError("", "")
+        End Try
+    End Sub
+
+    Private Sub frmEUSDSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+
+            lIni.Load()
+            lIni.GetValue(gKeys(6), txtSMTP.Text)
+            lIni.GetValue(gKeys(7), txtEmailAddr.Text)
+            lIni.GetValue(gKeys(8), txtProxy.Text)
+            lIni.GetValue(gKeys(10), txtUserName.Text)
+            lIni.GetValue(gKeys(9), txtPassword.Text)
+            lIni.GetValue(gKeys(11), txtDomain.Text)
+
+            Dim strx, stry As String
+
+            lIni.GetValue(gKeys(12), strx)
+            chkBypass.Checked = False
+            If strx = "1" Then chkBypass.Checked = True
+
+            lIni.GetValue(gKeys(13), stry)
+            chkView.Checked = False
+            If stry = "1" Then chkView.Checked = True
+
+        Catch ex As Exception
+            ITAXError("", "")
+        End Try
+    End Sub
+
+End Class
