@@ -50,7 +50,7 @@ Public Class frmEUSDSettingsNew
 
 
         Catch ex As Exception
-            ITAXError("", "")
+            CALVEMEXError("", "")
         End Try
     End Sub
 
@@ -76,7 +76,7 @@ Public Class frmEUSDSettingsNew
             If stry = "1" Then chkView.Checked = True
 
         Catch ex As Exception
-            ITAXError("", "")
+            CALVEMEXError("", "")
         End Try
     End Sub
 

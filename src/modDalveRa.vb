@@ -37,6 +37,16 @@ Module modDalveRa
         "BYPASS_ON_LOCAL", _
         "VIEW_SETTINGS"}
 
+    ''' <summary>
+    ''' The key of the encrypted settings file.
+    ''' </summary>
+    Friend gstrEUSDEnc As String = "DalveRa-EUSD-2026"
+
+    ''' <summary>
+    ''' The text of the last message shown to the user.
+    ''' </summary>
+    Friend strMsg As String
+
     Public Sub Main()
         Try
             Dim frmMain As New DalveRa
@@ -45,6 +55,15 @@ Module modDalveRa
         Catch ex As Exception
             CALVEMEXError("", "")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Tells the user of the error just caught: inside a Catch, VB's Err object holds it.
+    ''' strSource and strDetail, where given, stand before it.
+    ''' </summary>
+    Friend Sub CALVEMEXError(ByVal strSource As String, ByVal strDetail As String)
+        strMsg = Trim(strSource & " " & strDetail & " Error " & Err.Number & ": " & Err.Description)
+        MsgBox(strMsg, MsgBoxStyle.Critical, "JALROZO")
     End Sub
 
 End Module
