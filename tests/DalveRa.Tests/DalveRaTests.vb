@@ -17,6 +17,7 @@ Public Class DalveRaTests
         Assert.True(IO.File.Exists(strIni))
         frmMain.Close()
         Assert.True(frmMain.IsDisposed)
+        IO.File.Delete(strIni)
     End Sub
 
     <Fact>
