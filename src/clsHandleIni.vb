@@ -138,7 +138,7 @@ Public Class clsHandleIni
             CALVEMEXError("", "")
             Return True
         Finally
-            ' The writer must be closed before Encrypt moves or deletes the temp copy.
+            ' The writer must be closed before Encrypt copies or deletes the temp copy.
             If Not (lStrmWrtr Is Nothing) Then lStrmWrtr.Close()
             ' This runs on every exit, so the temp copy is turned back into the settings file.
             Call Encrypt()
@@ -148,6 +148,7 @@ Public Class clsHandleIni
     Public Function Load() As Boolean
         Dim strArr() As String
         Dim strLine As String
+        Dim intVals As Integer
 
         Try
             If Not IO.File.Exists(lstrPath) Then Return False
@@ -156,9 +157,9 @@ Public Class clsHandleIni
             ' block calls Encrypt.
             Call Decrypt()
 
-            ' This replaces the seeded table, so keys absent from the file are dropped until Save
-            ' writes them back empty.
+            ' The table is seeded anew, so keys absent from the file keep an empty value.
             lHashVals = New Hashtable
+            LoadHashTable()
             lStrmRdr = Nothing
             lStrmRdr = New IO.StreamReader(lstrPathTemp)
             Do
@@ -176,14 +177,17 @@ Public Class clsHandleIni
                     'Disregard any lines without a key
                     'value pair control statement
                     If ((strArr(0) <> Nothing) And _
-                        (strArr(0) <> "")) Then
+                        (strArr(0) <> "") AndAlso _
+                        (strArr.Length > 1)) Then
 
-                        lHashVals.Add(strArr(0), strArr(1))
+                        ' A repeated key keeps its last value.
+                        lHashVals(strArr(0)) = strArr(1)
+                        intVals += 1
                     End If
                 End If
             Loop
 
-            If lHashVals.Count < 1 Then
+            If intVals < 1 Then
                 lERR = eERRORS.eNO_VALS
                 Return True
             End If
@@ -211,7 +215,7 @@ Public Class clsHandleIni
 
                 clsEncrypt.Encrypt()
             Else
-                IO.File.Move(lstrPathTemp, lstrPath)
+                IO.File.Copy(lstrPathTemp, lstrPath, True)
             End If
             
             IO.File.Delete(lstrPathTemp)
@@ -236,7 +240,7 @@ Public Class clsHandleIni
 
                 clsEncrypt.Decrypt()
             Else
-                IO.File.Move(lstrPath, lstrPathTemp)
+                IO.File.Copy(lstrPath, lstrPathTemp, True)
             End If
 
             ' The file is removed on both branches, and Encrypt must run afterwards to recreate

@@ -69,4 +69,32 @@ Public Class IniTests
         Assert.Equal("No values found", ini.LastError)
     End Sub
 
+    <Fact>
+    Public Sub LoadSkipsLinesWithoutPairKeepsTheLastRepeatAndStoresKeysTheFileLacks()
+        Dim strPath As String = TempPath()
+        WritePlain(strPath, "#h" & vbCrLf & "A=1" & vbCrLf & "no pair" & vbCrLf & "A=2" & vbCrLf)
+        Dim ini As New clsHandleIni(strPath, New ArrayList({"A", "B"}), "h", True)
+
+        Dim strVal As String = Nothing
+        ini.GetValue("A", strVal)
+        Assert.Equal("2", strVal)
+
+        ini.SetValue("B", "x")
+        Assert.False(ini.Save())
+        Dim strNL As String = Environment.NewLine
+        Assert.Equal("#h" & strNL & "A=2" & strNL & "B=x" & strNL, ReadPlain(strPath))
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutEncryptionReplacesThePlainFile()
+        Dim strPath As String = TempPath()
+        Dim ini As New clsHandleIni(strPath, New ArrayList({"A"}), "h", False)
+
+        ini.SetValue("A", "1")
+        Assert.False(ini.Save())
+        Dim strNL As String = Environment.NewLine
+        Assert.Equal("#h" & strNL & "A=1" & strNL, IO.File.ReadAllText(strPath))
+        Assert.False(IO.File.Exists(strPath & ".tmp"))
+    End Sub
+
 End Class
