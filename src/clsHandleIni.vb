@@ -72,6 +72,7 @@ Public Class clsHandleIni
                 lHashVals(lstr) = ""
             Next
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         End Try
@@ -87,6 +88,7 @@ Public Class clsHandleIni
                 strVal = lHashVals(strKey)
             End If
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         End Try
@@ -102,6 +104,7 @@ Public Class clsHandleIni
                 lHashVals(strKey) = strVal
             End If
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         End Try
@@ -135,13 +138,15 @@ Public Class clsHandleIni
                 lStrmWrtr.WriteLine(strLine)
             Next
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         Finally
             ' The writer must be closed before Encrypt copies or deletes the temp copy.
             If Not (lStrmWrtr Is Nothing) Then lStrmWrtr.Close()
-            ' This runs on every exit, so the temp copy is turned back into the settings file.
-            Call Encrypt()
+            ' This runs on every exit, so the temp copy is turned back into the settings file, and
+            ' Save reports it when that fails.
+            If Encrypt() Then Save = True
         End Try
     End Function
 
@@ -192,6 +197,7 @@ Public Class clsHandleIni
                 Return True
             End If
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         Finally
@@ -220,6 +226,7 @@ Public Class clsHandleIni
             
             IO.File.Delete(lstrPathTemp)
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         End Try
@@ -247,6 +254,7 @@ Public Class clsHandleIni
             ' it.
             IO.File.Delete(lstrPath)
         Catch ex As Exception
+            lERR = eERRORS.eNUMBER
             CALVEMEXError("", "")
             Return True
         End Try
