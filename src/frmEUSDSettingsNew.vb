@@ -30,19 +30,19 @@ Public Class frmEUSDSettingsNew
                 Return
             End If
 
-            lIni.SetValue(gKeys(6), txtSMTP.Text)
-            lIni.SetValue(gKeys(7), txtEmailAddr.Text)
-            lIni.SetValue(gKeys(8), txtProxy.Text)
-            lIni.SetValue(gKeys(10), txtUserName.Text)
-            lIni.SetValue(gKeys(9), txtPassword.Text)
+            lIni.SetValue(gKeys(eKEYS.eSMTP), txtSMTP.Text)
+            lIni.SetValue(gKeys(eKEYS.eEMAIL), txtEmailAddr.Text)
+            lIni.SetValue(gKeys(eKEYS.ePROXY), txtProxy.Text)
+            lIni.SetValue(gKeys(eKEYS.eUNAME), txtUserName.Text)
+            lIni.SetValue(gKeys(eKEYS.ePWORD), txtPassword.Text)
 
-            lIni.SetValue(gKeys(11), txtDomain.Text)
+            lIni.SetValue(gKeys(eKEYS.eDOMAIN), txtDomain.Text)
 
             Dim strx As String = IIf(chkBypass.Checked = True, "1", "0")
-            lIni.SetValue(gKeys(12), strx)
+            lIni.SetValue(gKeys(eKEYS.eBYPASS), strx)
 
             Dim stry As String = IIf(chkView.Checked = True, "1", "0")
-            lIni.SetValue(gKeys(13), stry)
+            lIni.SetValue(gKeys(eKEYS.eVIEW), stry)
 
             lIni.Save()
 
@@ -58,20 +58,20 @@ Public Class frmEUSDSettingsNew
         Try
 
             lIni.Load()
-            lIni.GetValue(gKeys(6), txtSMTP.Text)
-            lIni.GetValue(gKeys(7), txtEmailAddr.Text)
-            lIni.GetValue(gKeys(8), txtProxy.Text)
-            lIni.GetValue(gKeys(10), txtUserName.Text)
-            lIni.GetValue(gKeys(9), txtPassword.Text)
-            lIni.GetValue(gKeys(11), txtDomain.Text)
+            lIni.GetValue(gKeys(eKEYS.eSMTP), txtSMTP.Text)
+            lIni.GetValue(gKeys(eKEYS.eEMAIL), txtEmailAddr.Text)
+            lIni.GetValue(gKeys(eKEYS.ePROXY), txtProxy.Text)
+            lIni.GetValue(gKeys(eKEYS.eUNAME), txtUserName.Text)
+            lIni.GetValue(gKeys(eKEYS.ePWORD), txtPassword.Text)
+            lIni.GetValue(gKeys(eKEYS.eDOMAIN), txtDomain.Text)
 
             Dim strx, stry As String
 
-            lIni.GetValue(gKeys(12), strx)
+            lIni.GetValue(gKeys(eKEYS.eBYPASS), strx)
             chkBypass.Checked = False
             If strx = "1" Then chkBypass.Checked = True
 
-            lIni.GetValue(gKeys(13), stry)
+            lIni.GetValue(gKeys(eKEYS.eVIEW), stry)
             chkView.Checked = False
             If stry = "1" Then chkView.Checked = True
 
