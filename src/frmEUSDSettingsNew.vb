@@ -38,11 +38,9 @@ Public Class frmEUSDSettingsNew
 
             lIni.SetValue(gKeys(eKEYS.eDOMAIN), txtDomain.Text)
 
-            Dim strx As String = IIf(chkBypass.Checked = True, "1", "0")
-            lIni.SetValue(gKeys(eKEYS.eBYPASS), strx)
+            lIni.SetValue(gKeys(eKEYS.eBYPASS), IIf(chkBypass.Checked = True, "1", "0"))
 
-            Dim stry As String = IIf(chkView.Checked = True, "1", "0")
-            lIni.SetValue(gKeys(eKEYS.eVIEW), stry)
+            lIni.SetValue(gKeys(eKEYS.eVIEW), IIf(chkView.Checked = True, "1", "0"))
 
             lIni.Save()
 
@@ -65,15 +63,15 @@ Public Class frmEUSDSettingsNew
             lIni.GetValue(gKeys(eKEYS.ePWORD), txtPassword.Text)
             lIni.GetValue(gKeys(eKEYS.eDOMAIN), txtDomain.Text)
 
-            Dim strx, stry As String
+            Dim strBypass, strView As String
 
-            lIni.GetValue(gKeys(eKEYS.eBYPASS), strx)
+            lIni.GetValue(gKeys(eKEYS.eBYPASS), strBypass)
             chkBypass.Checked = False
-            If strx = "1" Then chkBypass.Checked = True
+            If strBypass = "1" Then chkBypass.Checked = True
 
-            lIni.GetValue(gKeys(eKEYS.eVIEW), stry)
+            lIni.GetValue(gKeys(eKEYS.eVIEW), strView)
             chkView.Checked = False
-            If stry = "1" Then chkView.Checked = True
+            If strView = "1" Then chkView.Checked = True
 
         Catch ex As Exception
             CALVEMEXError("", "")
