@@ -67,9 +67,9 @@ Public Class clsHandleIni
         Try
             If (lListKeys Is Nothing) Then Return False
 
-            Dim lstr As String
-            For Each lstr In lListKeys
-                lHashVals(lstr) = ""
+            Dim strKey As String
+            For Each strKey In lListKeys
+                lHashVals(strKey) = ""
             Next
         Catch ex As Exception
             lERR = eERRORS.eNUMBER
